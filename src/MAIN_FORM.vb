@@ -129,7 +129,7 @@ Public Class MAIN_FORM
         My.Computer.Network.DownloadFile("http://addon-disk.example/IDisk/UserData/" & login.ID_TXT.Text & "/IAD.zip", OS & "\IAD.zip", "", "", True, 60, True)
 
         STATUS_CURRENT_LB.Text = "파일의 압축을 해제하는 중입니다"
-        Dim zip1 As ZipFile = ZipFile.Read(OS & "\IAD.zip", TextWriter.Null, System.Text.Encoding.GetEncoding(949))
+        Dim zip1 As ZipFile = ZipFile.Read(OS & "\IAD.zip", New ReadOptions With {.StatusMessageWriter = TextWriter.Null, .Encoding = System.Text.Encoding.GetEncoding(949)})
 
         STATUS_PB.Maximum = zip1.Entries.Count
         For Each e3 In zip1
@@ -305,7 +305,7 @@ Public Class MAIN_FORM
             STATUS_CURRENT_LB.Refresh()
 
             Dim e3 As ZipEntry
-            Dim zip1 As ZipFile = ZipFile.Read(OS & "\IAD.zip", TextWriter.Null, System.Text.Encoding.GetEncoding(949))
+            Dim zip1 As ZipFile = ZipFile.Read(OS & "\IAD.zip", New ReadOptions With {.StatusMessageWriter = TextWriter.Null, .Encoding = System.Text.Encoding.GetEncoding(949)})
             STATUS_PB.Maximum = zip1.Entries.Count
             For Each e3 In zip1
                 e3.Extract(OS, ExtractExistingFileAction.OverwriteSilently)
