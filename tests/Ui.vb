@@ -9,6 +9,42 @@ Friend Module Ui
     Private ReadOnly Steps As New System.Collections.Concurrent.BlockingCollection(Of Action)
     Private Owner As Thread
 
+    ' The server stand-in, started once for the tests on a new data folder with two accounts.
+    Public ReadOnly Data As String = StartServer()
+
+    Private Function StartServer() As String
+        Dim folder = NewFolder()
+        File.WriteAllText(Path.Combine(folder, "accounts.txt"), "tester secret" & vbLf & "newcomer pass" & vbLf)
+        AddonServer.AddonServer.Start(folder, "http://*:80/")
+        Return folder
+    End Function
+
+    Public Function NewFolder() As String
+        Return Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+    End Function
+
+    ' Opens a new login form, as the program starts, with the install folder in the registry (none for Nothing).
+    Public Sub OpenLogin(ByVal installFolder As String)
+        Dim key = "SOFTWARE\Blizzard Entertainment\World of Warcraft"
+        Microsoft.Win32.Registry.LocalMachine.DeleteSubKeyTree(key, False)
+        If installFolder IsNot Nothing Then Microsoft.Win32.Registry.LocalMachine.CreateSubKey(key).SetValue("InstallPath", installFolder)
+        Forms.MAIN_FORM = Nothing
+        Forms.login = Nothing
+        Forms.login.Show()
+    End Sub
+
+    Public Sub LogIn(ByVal id As String, ByVal password As String, ByVal installFolder As String)
+        OpenLogin(installFolder)
+        Forms.login.ID_TXT.Text = id
+        Forms.login.PASSWD_TXT.Text = password
+        Forms.login.LOGIN_BNT.PerformClick()
+    End Sub
+
+    ' Raises a control's event as Windows Forms does, through its protected On... method.
+    Public Sub Raise(ByVal control As Control, ByVal method As String, ByVal e As EventArgs)
+        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, New Object() {e})
+    End Sub
+
     Public Sub Run(ByVal body As Action)
         If Owner Is Nothing Then
             Owner = New Thread(Sub()
