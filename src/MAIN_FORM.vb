@@ -198,7 +198,8 @@ Public Class MAIN_FORM
                 STATUS_PB.PerformStep()
                 _totalBytesAfterCompress = _totalBytesAfterCompress + e.CurrentEntry.CompressedSize
                 _totalBytesBeforeCompress = _totalBytesBeforeCompress + e.CurrentEntry.UncompressedSize
-                ProgressBar2.Value = CInt(ProgressBar2.Maximum = 2)
+                ProgressBar2.Value = 0
+                ProgressBar2.Maximum = 1
                 Me.Update()
             End If
 
