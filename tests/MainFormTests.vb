@@ -1,5 +1,3 @@
-Imports Ionic.Zip
-
 Public Class MainFormTests
 
     ' An install folder with add-ons in interface, wtf and fonts, a Korean file name and a .bak.

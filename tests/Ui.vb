@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports System.Threading
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ' Runs test steps on one thread that owns the forms, as the program's own thread does,
