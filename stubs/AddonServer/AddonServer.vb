@@ -5,8 +5,9 @@
 Public Module AddonServer
 
     Sub Main(ByVal args As String())
-        Start(If(args.Length > 0, args(0), "data"), If(args.Length > 1, args(1), "http://*:80/"))
-        Console.WriteLine("Serving " & Path.GetFullPath(If(args.Length > 0, args(0), "data")))
+        Dim data = If(args.Length > 0, args(0), "data")
+        Start(data, If(args.Length > 1, args(1), "http://*:80/"))
+        Console.WriteLine("Serving " & Path.GetFullPath(data))
         Threading.Thread.Sleep(Threading.Timeout.Infinite)
     End Sub
 
