@@ -12,7 +12,7 @@ Public Class LoginTests
 
     <Fact>
     Public Sub LoginShowsTheAccountAndInstallFolderOnTheMainForm()
-        Dim stored = Path.Combine(Ui.Data, "UserData", "tester", "IAD.zip")
+        Dim stored = Ui.Stored("tester")
         Directory.CreateDirectory(Path.GetDirectoryName(stored))
         File.WriteAllBytes(stored, New Byte(1233) {})
         Dim folder = Ui.NewFolder()

@@ -14,21 +14,17 @@ Public Class MainFormTests
         Return folder
     End Function
 
-    Private Shared Function Stored(ByVal id As String) As String
-        Return Path.Combine(Ui.Data, "UserData", id, "IAD.zip")
-    End Function
-
     <Fact>
     Public Sub UploadSendsTheAddOnsAndRemovesBakFiles()
         Dim folder = InstallFolder()
         Ui.Run(Sub()
                    Ui.LogIn("tester", "secret", folder)
                    Ui.Raise(Forms.MAIN_FORM.button3, "OnClick", EventArgs.Empty)
-                   Assert.Equal("애드온 사용 용량 : " & New FileInfo(Stored("tester")).Length & " bytes", Forms.MAIN_FORM.STATUS_ADDON_LB.Text)
+                   Assert.Equal("애드온 사용 용량 : " & New FileInfo(Ui.Stored("tester")).Length & " bytes", Forms.MAIN_FORM.STATUS_ADDON_LB.Text)
                    Assert.True(Forms.MAIN_FORM.button2.Enabled)
                End Sub)
         Assert.False(File.Exists(Path.Combine(folder, "interface", "AddOns", "Bag.lua.bak")))
-        Using zip = ZipFile.Read(Stored("tester"), New ReadOptions With {.Encoding = System.Text.Encoding.GetEncoding(949)})
+        Using zip = ZipFile.Read(Ui.Stored("tester"), New ReadOptions With {.Encoding = System.Text.Encoding.GetEncoding(949)})
             Assert.Equal({"fonts/ARIALN.TTF", "interface/AddOns/Bag.toc", "interface/AddOns/한글/한글파일.lua", "wtf/Account/SavedVariables.lua"},
                          zip.Entries.Where(Function(e) Not e.IsDirectory).Select(Function(e) e.FileName).OrderBy(Function(n) n, StringComparer.Ordinal))
         End Using
@@ -40,7 +36,7 @@ Public Class MainFormTests
         Dim big(19999999) As Byte
         Call New Random(1).NextBytes(big)
         File.WriteAllBytes(Path.Combine(folder, "fonts", "big.ttf"), big)
-        Dim before = If(File.Exists(Stored("tester")), File.ReadAllBytes(Stored("tester")), Nothing)
+        Dim before = If(File.Exists(Ui.Stored("tester")), File.ReadAllBytes(Ui.Stored("tester")), Nothing)
         Dim message = Ui.Answer(Sub()
                                     Ui.LogIn("tester", "secret", folder)
                                     Forms.MAIN_FORM.DEL_BAK_CHK.Checked = False
@@ -48,7 +44,7 @@ Public Class MainFormTests
                                 End Sub)
         Assert.Equal("압축된 애드온의 용량이 20메가를 초과했습니다", message)
         Assert.True(File.Exists(Path.Combine(folder, "interface", "AddOns", "Bag.lua.bak")))
-        Assert.Equal(before, If(File.Exists(Stored("tester")), File.ReadAllBytes(Stored("tester")), Nothing))
+        Assert.Equal(before, If(File.Exists(Ui.Stored("tester")), File.ReadAllBytes(Ui.Stored("tester")), Nothing))
         Ui.Run(Sub() Assert.True(Forms.MAIN_FORM.button3.Enabled))
     End Sub
 

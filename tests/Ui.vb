@@ -16,6 +16,11 @@ Friend Module Ui
         Return folder
     End Function
 
+    ' Where the server stand-in keeps the id's upload.
+    Public Function Stored(ByVal id As String) As String
+        Return Path.Combine(Data, "UserData", id, "IAD.zip")
+    End Function
+
     Public Function NewFolder() As String
         Return Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
     End Function
