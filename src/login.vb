@@ -11,7 +11,12 @@ Public Class login
     Private Sub login_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         '//온라인 상태인지 확인
-        If (My.Computer.Network.Ping("addon.example") = True) Then
+        Dim online As Boolean
+        Try
+            online = My.Computer.Network.Ping("addon.example")
+        Catch ex As Exception
+        End Try
+        If (online = True) Then
             '//온라인 상태이면 보여주기
             ID_TXT.Visible = True
             PASSWD_TXT.Visible = True
@@ -39,9 +44,9 @@ Public Class login
         End If
 
 
-        Dim Clcl As String = AxInet.OpenURL("http://addon.example/IDisk/html/addon.php?mode=du&file=addons&id=" & ID_TXT.Text & "&pw=" & PASSWD_TXT.Text, 0)
-        Dim Clcl2 As String = AxInet.OpenURL("http://addon.example/IDisk/html/addon.php?mode=du&file=update&id=" & ID_TXT.Text & "&pw=" & PASSWD_TXT.Text, 0)
-        Dim success_req As String = AxInet.OpenURL("http://addon.example/IDisk/html/result.php?mode=login&id=" & ID_TXT.Text & "&pw=" & PASSWD_TXT.Text, 0)
+        Dim Clcl As String = AxInet.OpenURL("http://addon.example/IDisk/html/addon.php?mode=du&file=addons&id=" & Uri.EscapeDataString(ID_TXT.Text) & "&pw=" & Uri.EscapeDataString(PASSWD_TXT.Text), 0)
+        Dim Clcl2 As String = AxInet.OpenURL("http://addon.example/IDisk/html/addon.php?mode=du&file=update&id=" & Uri.EscapeDataString(ID_TXT.Text) & "&pw=" & Uri.EscapeDataString(PASSWD_TXT.Text), 0)
+        Dim success_req As String = AxInet.OpenURL("http://addon.example/IDisk/html/result.php?mode=login&id=" & Uri.EscapeDataString(ID_TXT.Text) & "&pw=" & Uri.EscapeDataString(PASSWD_TXT.Text), 0)
         Dim success As String
         Dim new_A1 As String = AxInet.OpenURL("http://addon.example/IDisk/html/new_addon.php?num=1", 0)
         Dim new_A2 As String = AxInet.OpenURL("http://addon.example/IDisk/html/new_addon.php?num=2", 0)
@@ -51,7 +56,7 @@ Public Class login
 
 
         success = Microsoft.VisualBasic.Left(success_req, 3)
-        Dim ID As String = Mid(success_req, 8, Len(success_req) - 3)
+        Dim ID As String = Mid(success_req, 8)
         If (success = "+OK") Then
 
             '//아이디비번 가리기

@@ -11,6 +11,21 @@ Public Class LoginTests
     End Sub
 
     <Fact>
+    Public Sub LoginFormSaysTheServiceIsDownWhenTheServerCantBeFound()
+        Dim hosts = File.ReadAllText("/etc/hosts")
+        File.WriteAllText("/etc/hosts", String.Join(vbLf, hosts.Split(ChrW(10)).Where(Function(line) Not line.Contains("addon.example"))))
+        Try
+            Ui.Run(Sub()
+                       Ui.OpenLogin(Nothing)
+                       Assert.False(Forms.login.ID_TXT.Visible)
+                       Assert.Equal("현재 서비스를 이용 할 수 없습니다. 잠시뒤에 다시 이용 해 주십시오.", Forms.login.CONN_ERR_LB.Text)
+                   End Sub)
+        Finally
+            File.WriteAllText("/etc/hosts", hosts)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub LoginShowsTheAccountAndInstallFolderOnTheMainForm()
         Dim stored = Ui.Stored("tester")
         Directory.CreateDirectory(Path.GetDirectoryName(stored))
@@ -31,6 +46,12 @@ Public Class LoginTests
     <Fact>
     Public Sub LoginWithoutInstallFolderInRegistryAsksForAFolderChange()
         Assert.Equal("레지스트리 자동 검색 실패. 폴더 변경을 눌러주세요", Ui.Answer(Sub() Ui.LogIn("tester", "secret", Nothing)))
+        Ui.Run(Sub() Assert.True(Forms.MAIN_FORM.Visible))
+    End Sub
+
+    <Fact>
+    Public Sub PasswordWithAmpersandSpacePlusOrHashLogsIn()
+        Assert.Null(Ui.Answer(Sub() Ui.LogIn("odd", "a&b +c#", Ui.NewFolder())))
         Ui.Run(Sub() Assert.True(Forms.MAIN_FORM.Visible))
     End Sub
 

@@ -6,12 +6,12 @@ Friend Module Ui
     Private ReadOnly Steps As New System.Collections.Concurrent.BlockingCollection(Of Action)
     Private Owner As Thread
 
-    ' The server stand-in, started once for the tests on a new data folder with two accounts.
+    ' The server stand-in, started once for the tests on a new data folder with three accounts.
     Public ReadOnly Data As String = StartServer()
 
     Private Function StartServer() As String
         Dim folder = NewFolder()
-        File.WriteAllText(Path.Combine(folder, "accounts.txt"), "tester secret" & vbLf & "newcomer pass" & vbLf)
+        File.WriteAllText(Path.Combine(folder, "accounts.txt"), "tester secret" & vbLf & "newcomer pass" & vbLf & "odd a&b +c#" & vbLf)
         AddonServer.AddonServer.Start(folder, "http://*:80/")
         Return folder
     End Function
