@@ -92,20 +92,24 @@ Public Class MAIN_FORM
 
         If addon_zip.Length < 20000000 Then
             STATUS_CURRENT_LB.Text = "애드온을 업로드하는 중입니다"
-            My.Computer.Network.UploadFile(OS & "\IAD.zip", "http://addon-disk.example/IDisk/html/file_test.php?id=" & login.ID_TXT.Text, "", "", True, 60, FileIO.UICancelOption.ThrowException)
-            STATUS_CURRENT_LB.Text = "업로드가 완료 되었습니다"
+            Try
+                My.Computer.Network.UploadFile(OS & "\IAD.zip", "http://addon-disk.example/IDisk/html/file_test.php?id=" & Uri.EscapeDataString(login.ID_TXT.Text), "", "", True, 60, FileIO.UICancelOption.ThrowException)
+                STATUS_CURRENT_LB.Text = "업로드가 완료 되었습니다"
 
-            STATUS_PB.Value = 0
-            ProgressBar2.Value = 0
+                STATUS_PB.Value = 0
+                ProgressBar2.Value = 0
 
-            Dim TEMP As Object
-            TEMP = AxInet.OpenURL("http://addon-disk.example/IDisk/html/addon.php?mode=du&file=addons&id=" & login.ID_TXT.Text & "&pw=" & login.PASSWD_TXT.Text, 0)
+                Dim TEMP As Object
+                TEMP = AxInet.OpenURL("http://addon-disk.example/IDisk/html/addon.php?mode=du&file=addons&id=" & Uri.EscapeDataString(login.ID_TXT.Text) & "&pw=" & Uri.EscapeDataString(login.PASSWD_TXT.Text), 0)
 
-            Dim TEMP_2 As Object
-            TEMP_2 = AxInet.OpenURL("http://addon-disk.example/IDisk/html/addon.php?mode=du&file=update&id=" & login.ID_TXT.Text & "&pw=" & login.PASSWD_TXT.Text, 0)
+                Dim TEMP_2 As Object
+                TEMP_2 = AxInet.OpenURL("http://addon-disk.example/IDisk/html/addon.php?mode=du&file=update&id=" & Uri.EscapeDataString(login.ID_TXT.Text) & "&pw=" & Uri.EscapeDataString(login.PASSWD_TXT.Text), 0)
 
-            STATUS_ADDON_LB.Text = "애드온 사용 용량 : " & TEMP
-            STATUS_DATE_LB.Text = "마지막 업로드 날짜 : " & TEMP_2
+                STATUS_ADDON_LB.Text = "애드온 사용 용량 : " & TEMP
+                STATUS_DATE_LB.Text = "마지막 업로드 날짜 : " & TEMP_2
+            Catch ex As Exception
+                MsgBox("업로드 중 알수 없는 에러가 발생 했습니다")
+            End Try
 
             button3.Enabled = True
             button2.Enabled = True
@@ -126,19 +130,24 @@ Public Class MAIN_FORM
         Button4.Enabled = False
 
         STATUS_CURRENT_LB.Text = "서버에서 파일을 가져오는 중입니다"
-        My.Computer.Network.DownloadFile("http://addon-disk.example/IDisk/UserData/" & login.ID_TXT.Text & "/IAD.zip", OS & "\IAD.zip", "", "", True, 60, True)
+        Try
+            My.Computer.Network.DownloadFile("http://addon-disk.example/IDisk/UserData/" & Uri.EscapeDataString(login.ID_TXT.Text) & "/IAD.zip", OS & "\IAD.zip", "", "", True, 60, True)
 
-        STATUS_CURRENT_LB.Text = "파일의 압축을 해제하는 중입니다"
-        Dim zip1 As ZipFile = ZipFile.Read(OS & "\IAD.zip", New ReadOptions With {.StatusMessageWriter = TextWriter.Null, .Encoding = System.Text.Encoding.GetEncoding(949)})
+            STATUS_CURRENT_LB.Text = "파일의 압축을 해제하는 중입니다"
+            Using zip1 As ZipFile = ZipFile.Read(OS & "\IAD.zip", New ReadOptions With {.StatusMessageWriter = TextWriter.Null, .Encoding = System.Text.Encoding.GetEncoding(949)})
 
-        STATUS_PB.Maximum = zip1.Entries.Count
-        For Each e3 In zip1
-            e3.Extract(OS, ExtractExistingFileAction.OverwriteSilently)
-            STATUS_PB.Value = STATUS_PB.Value + 1
-        Next
+                STATUS_PB.Maximum = zip1.Entries.Count
+                For Each e3 In zip1
+                    e3.Extract(OS, ExtractExistingFileAction.OverwriteSilently)
+                    STATUS_PB.Value = STATUS_PB.Value + 1
+                Next
+            End Using
 
-        STATUS_PB.Value = 0
-        STATUS_CURRENT_LB.Text = "애드온 설치가 완료 되었습니다"
+            STATUS_PB.Value = 0
+            STATUS_CURRENT_LB.Text = "애드온 설치가 완료 되었습니다"
+        Catch ex As Exception
+            MsgBox("서버에 애드온이 존재하지 않거나 알수 없는 에러가 발생 했습니다")
+        End Try
         button3.Enabled = True
         button2.Enabled = True
         Button4.Enabled = True
@@ -279,6 +288,10 @@ Public Class MAIN_FORM
         Button4.Enabled = False
 
         Try
+            STATUS_CURRENT_LB.Text = "서버에서 파일을 가져오는 중입니다"
+            STATUS_CURRENT_LB.Refresh()
+            My.Computer.Network.DownloadFile("http://addon-disk.example/IDisk/UserData/" & Uri.EscapeDataString(login.ID_TXT.Text) & "/IAD.zip", OS & "\IAD.zip", "", "", True, 60, True)
+
             If My.Computer.FileSystem.DirectoryExists(OS & "\interface") = True Then
                 STATUS_CURRENT_LB.Text = "기존의 애드온 파일을 삭제 중입니다"
                 STATUS_CURRENT_LB.Refresh()
@@ -297,24 +310,20 @@ Public Class MAIN_FORM
                 My.Computer.FileSystem.DeleteDirectory(OS & "\fonts", FileIO.DeleteDirectoryOption.DeleteAllContents)
             End If
 
-
-            STATUS_CURRENT_LB.Text = "서버에서 파일을 가져오는 중입니다"
-            STATUS_CURRENT_LB.Refresh()
-            My.Computer.Network.DownloadFile("http://addon-disk.example/IDisk/UserData/" & login.ID_TXT.Text & "/IAD.zip", OS & "\IAD.zip", "", "", True, 60, True)
-
             STATUS_CURRENT_LB.Text = "파일의 압축을 해제하는 중입니다"
             STATUS_CURRENT_LB.Refresh()
 
             Dim e3 As ZipEntry
-            Dim zip1 As ZipFile = ZipFile.Read(OS & "\IAD.zip", New ReadOptions With {.StatusMessageWriter = TextWriter.Null, .Encoding = System.Text.Encoding.GetEncoding(949)})
-            STATUS_PB.Maximum = zip1.Entries.Count
-            For Each e3 In zip1
-                e3.Extract(OS, ExtractExistingFileAction.OverwriteSilently)
-                STATUS_PB.Value = STATUS_PB.Value + 1
-            Next
+            Using zip1 As ZipFile = ZipFile.Read(OS & "\IAD.zip", New ReadOptions With {.StatusMessageWriter = TextWriter.Null, .Encoding = System.Text.Encoding.GetEncoding(949)})
+                STATUS_PB.Maximum = zip1.Entries.Count
+                For Each e3 In zip1
+                    e3.Extract(OS, ExtractExistingFileAction.OverwriteSilently)
+                    STATUS_PB.Value = STATUS_PB.Value + 1
+                Next
 
-            STATUS_PB.Value = 0
-            zip1.Dispose()
+                STATUS_PB.Value = 0
+                zip1.Dispose()
+            End Using
             STATUS_CURRENT_LB.Text = "애드온 설치가 완료 되었습니다"
 
             button3.Enabled = True
@@ -396,20 +405,24 @@ Public Class MAIN_FORM
 
         If addon_zip.Length < 20000000 Then
             STATUS_CURRENT_LB.Text = "애드온을 업로드하는 중입니다"
-            My.Computer.Network.UploadFile(OS & "\IAD.zip", "http://addon-disk.example/IDisk/html/file_test.php?id=" & login.ID_TXT.Text, "", "", True, 60, FileIO.UICancelOption.ThrowException)
-            STATUS_CURRENT_LB.Text = "업로드가 완료 되었습니다"
+            Try
+                My.Computer.Network.UploadFile(OS & "\IAD.zip", "http://addon-disk.example/IDisk/html/file_test.php?id=" & Uri.EscapeDataString(login.ID_TXT.Text), "", "", True, 60, FileIO.UICancelOption.ThrowException)
+                STATUS_CURRENT_LB.Text = "업로드가 완료 되었습니다"
 
-            STATUS_PB.Value = 0
-            ProgressBar2.Value = 0
+                STATUS_PB.Value = 0
+                ProgressBar2.Value = 0
 
-            Dim TEMP As Object
-            TEMP = AxInet.OpenURL("http://addon-disk.example/IDisk/html/addon.php?mode=du&file=addons&id=" & login.ID_TXT.Text & "&pw=" & login.PASSWD_TXT.Text, 0)
+                Dim TEMP As Object
+                TEMP = AxInet.OpenURL("http://addon-disk.example/IDisk/html/addon.php?mode=du&file=addons&id=" & Uri.EscapeDataString(login.ID_TXT.Text) & "&pw=" & Uri.EscapeDataString(login.PASSWD_TXT.Text), 0)
 
-            Dim TEMP_2 As Object
-            TEMP_2 = AxInet.OpenURL("http://addon-disk.example/IDisk/html/addon.php?mode=du&file=update&id=" & login.ID_TXT.Text & "&pw=" & login.PASSWD_TXT.Text, 0)
+                Dim TEMP_2 As Object
+                TEMP_2 = AxInet.OpenURL("http://addon-disk.example/IDisk/html/addon.php?mode=du&file=update&id=" & Uri.EscapeDataString(login.ID_TXT.Text) & "&pw=" & Uri.EscapeDataString(login.PASSWD_TXT.Text), 0)
 
-            STATUS_ADDON_LB.Text = "애드온 사용 용량 : " & TEMP
-            STATUS_DATE_LB.Text = "마지막 업로드 날짜 : " & TEMP_2
+                STATUS_ADDON_LB.Text = "애드온 사용 용량 : " & TEMP
+                STATUS_DATE_LB.Text = "마지막 업로드 날짜 : " & TEMP_2
+            Catch ex As Exception
+                MsgBox("업로드 중 알수 없는 에러가 발생 했습니다")
+            End Try
 
             button3.Enabled = True
             button2.Enabled = True

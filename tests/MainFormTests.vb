@@ -17,14 +17,14 @@ Public Class MainFormTests
     <Fact>
     Public Sub UploadSendsTheAddOnsAndRemovesBakFiles()
         Dim folder = InstallFolder()
-        Ui.Run(Sub()
-                   Ui.LogIn("tester", "secret", folder)
-                   Ui.Raise(Forms.MAIN_FORM.button3, "OnClick", EventArgs.Empty)
-                   Assert.Equal("애드온 사용 용량 : " & New FileInfo(Ui.Stored("tester")).Length & " bytes", Forms.MAIN_FORM.STATUS_ADDON_LB.Text)
-                   Assert.True(Forms.MAIN_FORM.button2.Enabled)
-               End Sub)
+        Ui.Answer(Sub()
+                      Ui.LogIn("odd", "a&b +c#", folder)
+                      Ui.Raise(Forms.MAIN_FORM.button3, "OnClick", EventArgs.Empty)
+                      Assert.Equal("애드온 사용 용량 : " & New FileInfo(Ui.Stored("odd")).Length & " bytes", Forms.MAIN_FORM.STATUS_ADDON_LB.Text)
+                      Assert.True(Forms.MAIN_FORM.button2.Enabled)
+                  End Sub)
         Assert.False(File.Exists(Path.Combine(folder, "interface", "AddOns", "Bag.lua.bak")))
-        Using zip = ZipFile.Read(Ui.Stored("tester"), New ReadOptions With {.Encoding = System.Text.Encoding.GetEncoding(949)})
+        Using zip = ZipFile.Read(Ui.Stored("odd"), New ReadOptions With {.Encoding = System.Text.Encoding.GetEncoding(949)})
             Assert.Equal({"fonts/ARIALN.TTF", "interface/AddOns/Bag.toc", "interface/AddOns/한글/한글파일.lua", "wtf/Account/SavedVariables.lua"},
                          zip.Entries.Where(Function(e) Not e.IsDirectory).Select(Function(e) e.FileName).OrderBy(Function(n) n, StringComparer.Ordinal))
         End Using
@@ -45,6 +45,22 @@ Public Class MainFormTests
         Assert.Equal("압축된 애드온의 용량이 20메가를 초과했습니다", message)
         Assert.True(File.Exists(Path.Combine(folder, "interface", "AddOns", "Bag.lua.bak")))
         Assert.Equal(before, If(File.Exists(Ui.Stored("tester")), File.ReadAllBytes(Ui.Stored("tester")), Nothing))
+        Ui.Run(Sub() Assert.True(Forms.MAIN_FORM.button3.Enabled))
+    End Sub
+
+    <Fact>
+    Public Sub UploadWithTheServerDownSaysSoAndFreesTheButtons()
+        Dim folder = InstallFolder()
+        Dim message = Ui.Answer(Sub()
+                                    Ui.LogIn("tester", "secret", folder)
+                                    Ui.Server.Close()
+                                    Try
+                                        Ui.Raise(Forms.MAIN_FORM.button3, "OnClick", EventArgs.Empty)
+                                    Finally
+                                        Ui.Server = AddonServer.AddonServer.Start(Ui.Data, "http://*:80/")
+                                    End Try
+                                End Sub)
+        Assert.Equal("업로드 중 알수 없는 에러가 발생 했습니다", message)
         Ui.Run(Sub() Assert.True(Forms.MAIN_FORM.button3.Enabled))
     End Sub
 
@@ -90,6 +106,7 @@ Public Class MainFormTests
                                     Ui.Raise(Forms.MAIN_FORM.button2, "OnClick", EventArgs.Empty)
                                 End Sub)
         Assert.Equal("서버에 애드온이 존재하지 않거나 알수 없는 에러가 발생 했습니다", message)
+        Assert.Equal("Bag = {}", File.ReadAllText(Path.Combine(folder, "wtf", "Account", "SavedVariables.lua")))
         Ui.Run(Sub()
                    Assert.True(Forms.MAIN_FORM.button2.Enabled)
                    Assert.True(Forms.MAIN_FORM.button3.Enabled)

@@ -7,12 +7,13 @@ Friend Module Ui
     Private Owner As Thread
 
     ' The server stand-in, started once for the tests on a new data folder with three accounts.
+    Public Server As System.Net.HttpListener
     Public ReadOnly Data As String = StartServer()
 
     Private Function StartServer() As String
         Dim folder = NewFolder()
         File.WriteAllText(Path.Combine(folder, "accounts.txt"), "tester secret" & vbLf & "newcomer pass" & vbLf & "odd a&b +c#" & vbLf)
-        AddonServer.AddonServer.Start(folder, "http://*:80/")
+        Server = AddonServer.AddonServer.Start(folder, "http://*:80/")
         Return folder
     End Function
 
