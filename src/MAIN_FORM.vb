@@ -99,14 +99,14 @@ Public Class MAIN_FORM
                 STATUS_PB.Value = 0
                 ProgressBar2.Value = 0
 
-                Dim TEMP As Object
-                TEMP = AxInet.OpenURL("http://addon-disk.example/IDisk/html/addon.php?mode=du&file=addons&id=" & Uri.EscapeDataString(login.ID_TXT.Text) & "&pw=" & Uri.EscapeDataString(login.PASSWD_TXT.Text), 0)
+                Dim addon_usage As Object
+                addon_usage = AxInet.OpenURL("http://addon-disk.example/IDisk/html/addon.php?mode=du&file=addons&id=" & Uri.EscapeDataString(login.ID_TXT.Text) & "&pw=" & Uri.EscapeDataString(login.PASSWD_TXT.Text), 0)
 
-                Dim TEMP_2 As Object
-                TEMP_2 = AxInet.OpenURL("http://addon-disk.example/IDisk/html/addon.php?mode=du&file=update&id=" & Uri.EscapeDataString(login.ID_TXT.Text) & "&pw=" & Uri.EscapeDataString(login.PASSWD_TXT.Text), 0)
+                Dim last_upload As Object
+                last_upload = AxInet.OpenURL("http://addon-disk.example/IDisk/html/addon.php?mode=du&file=update&id=" & Uri.EscapeDataString(login.ID_TXT.Text) & "&pw=" & Uri.EscapeDataString(login.PASSWD_TXT.Text), 0)
 
-                STATUS_ADDON_LB.Text = "애드온 사용 용량 : " & TEMP
-                STATUS_DATE_LB.Text = "마지막 업로드 날짜 : " & TEMP_2
+                STATUS_ADDON_LB.Text = "애드온 사용 용량 : " & addon_usage
+                STATUS_DATE_LB.Text = "마지막 업로드 날짜 : " & last_upload
             Catch ex As Exception
                 MsgBox("업로드 중 알수 없는 에러가 발생 했습니다")
             End Try
@@ -412,14 +412,14 @@ Public Class MAIN_FORM
                 STATUS_PB.Value = 0
                 ProgressBar2.Value = 0
 
-                Dim TEMP As Object
-                TEMP = AxInet.OpenURL("http://addon-disk.example/IDisk/html/addon.php?mode=du&file=addons&id=" & Uri.EscapeDataString(login.ID_TXT.Text) & "&pw=" & Uri.EscapeDataString(login.PASSWD_TXT.Text), 0)
+                Dim addon_usage As Object
+                addon_usage = AxInet.OpenURL("http://addon-disk.example/IDisk/html/addon.php?mode=du&file=addons&id=" & Uri.EscapeDataString(login.ID_TXT.Text) & "&pw=" & Uri.EscapeDataString(login.PASSWD_TXT.Text), 0)
 
-                Dim TEMP_2 As Object
-                TEMP_2 = AxInet.OpenURL("http://addon-disk.example/IDisk/html/addon.php?mode=du&file=update&id=" & Uri.EscapeDataString(login.ID_TXT.Text) & "&pw=" & Uri.EscapeDataString(login.PASSWD_TXT.Text), 0)
+                Dim last_upload As Object
+                last_upload = AxInet.OpenURL("http://addon-disk.example/IDisk/html/addon.php?mode=du&file=update&id=" & Uri.EscapeDataString(login.ID_TXT.Text) & "&pw=" & Uri.EscapeDataString(login.PASSWD_TXT.Text), 0)
 
-                STATUS_ADDON_LB.Text = "애드온 사용 용량 : " & TEMP
-                STATUS_DATE_LB.Text = "마지막 업로드 날짜 : " & TEMP_2
+                STATUS_ADDON_LB.Text = "애드온 사용 용량 : " & addon_usage
+                STATUS_DATE_LB.Text = "마지막 업로드 날짜 : " & last_upload
             Catch ex As Exception
                 MsgBox("업로드 중 알수 없는 에러가 발생 했습니다")
             End Try

@@ -44,8 +44,8 @@ Public Class login
         End If
 
 
-        Dim Clcl As String = AxInet.OpenURL("http://addon.example/IDisk/html/addon.php?mode=du&file=addons&id=" & Uri.EscapeDataString(ID_TXT.Text) & "&pw=" & Uri.EscapeDataString(PASSWD_TXT.Text), 0)
-        Dim Clcl2 As String = AxInet.OpenURL("http://addon.example/IDisk/html/addon.php?mode=du&file=update&id=" & Uri.EscapeDataString(ID_TXT.Text) & "&pw=" & Uri.EscapeDataString(PASSWD_TXT.Text), 0)
+        Dim addon_usage As String = AxInet.OpenURL("http://addon.example/IDisk/html/addon.php?mode=du&file=addons&id=" & Uri.EscapeDataString(ID_TXT.Text) & "&pw=" & Uri.EscapeDataString(PASSWD_TXT.Text), 0)
+        Dim last_upload As String = AxInet.OpenURL("http://addon.example/IDisk/html/addon.php?mode=du&file=update&id=" & Uri.EscapeDataString(ID_TXT.Text) & "&pw=" & Uri.EscapeDataString(PASSWD_TXT.Text), 0)
         Dim success_req As String = AxInet.OpenURL("http://addon.example/IDisk/html/result.php?mode=login&id=" & Uri.EscapeDataString(ID_TXT.Text) & "&pw=" & Uri.EscapeDataString(PASSWD_TXT.Text), 0)
         Dim success As String
         Dim new_A1 As String = AxInet.OpenURL("http://addon.example/IDisk/html/new_addon.php?num=1", 0)
@@ -70,8 +70,8 @@ Public Class login
 
             '//사용용량 설정
             MAIN_FORM.HELLO_LB.Text = ID & "님의 정보"
-            MAIN_FORM.STATUS_ADDON_LB.Text = "애드온 사용 용량 : " & Clcl
-            MAIN_FORM.STATUS_DATE_LB.Text = "마지막 업로드 날짜 : " & Clcl2
+            MAIN_FORM.STATUS_ADDON_LB.Text = "애드온 사용 용량 : " & addon_usage
+            MAIN_FORM.STATUS_DATE_LB.Text = "마지막 업로드 날짜 : " & last_upload
 
             '//OS 레지스트리 셋
             If XP_REG Is Nothing Then
