@@ -228,14 +228,13 @@ Public Class MAIN_FORM
                 If ProgressBar2.Maximum = 1 Then
                     ' this is the first time entering the method for this entry
                     Dim max As Int64 = e.TotalBytesToTransfer
-                    Dim maxIn32up As Int64 = 2147483647
                     _progress2MaxFactor = 0
-                    Do While max > maxIn32up
+                    Do While max > Int32.MaxValue
                         max = max / 2
                         _progress2MaxFactor += 1
                     Loop
 
-                    If CInt(max) < 0 Then
+                    If max < 0 Then
                         max = max * (-1)
                     End If
 

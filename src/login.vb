@@ -106,7 +106,7 @@ Public Class login
 
     '엔터키 입력//
     Private Sub PASSWD_TXT_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles PASSWD_TXT.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             LOGIN_BNT.PerformClick()
         End If
     End Sub
