@@ -321,7 +321,6 @@ Public Class MAIN_FORM
                 Next
 
                 STATUS_PB.Value = 0
-                zip1.Dispose()
             End Using
             STATUS_CURRENT_LB.Text = "애드온 설치가 완료 되었습니다"
 
